@@ -17,6 +17,10 @@ Partial Public Class BraneRio
         _AutomatsicStart = AutomatsicStart
     End Sub
 
+    Public Shared Sub Main()
+        Application.Run(New BraneRio())
+    End Sub
+
     ''' <summary>
     ''' http://www.vbarchiv.net/tipps/details.php?id=1
     ''' </summary>
