@@ -9,9 +9,8 @@ Module GetCallingAssembly
 
 
     Public Function TimeStamp() As String
-        ' Date.Now is read twice, so the trailing hundredths can come from a later instant than
-        ' the milliseconds before them.
-        Dim strTimeStamp As String = Date.Now.ToString("yyyy-MM-dd-HHmmss-fff") & " " & Date.Now.ToString("ff")
+        Dim dtNow As Date = Date.Now
+        Dim strTimeStamp As String = dtNow.ToString("yyyy-MM-dd-HHmmss-fff") & " " & dtNow.ToString("ff")
 
         Return strTimeStamp
     End Function
