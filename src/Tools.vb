@@ -3,8 +3,6 @@ Imports System.Threading
 Public Class Tools
 
     Public Shared IsFastModus As Boolean = False
-    Private Shared m_File As String = ""
-    Private Shared m_Exists As Boolean = False
     Public Shared LocalInstallFile As String = ""
 
     Public Shared ProxyUseReady As Boolean = False
@@ -58,14 +56,14 @@ Public Class Tools
     ''' most five seconds.
     ''' </summary>
     Public Shared Function PathExistsTimeOut(ByVal pfad As String) As Boolean
-        m_File = pfad
-        m_Exists = False
+        ' Each call has its own path and result, so a late probe from an earlier call changes nothing.
+        Dim _exists As Boolean = False
         Dim t As New Thread(New ThreadStart(
           Sub()
               ' Any exception, including access denied, leaves the result False.
               Try
-                  IO.Directory.EnumerateDirectories(m_File)
-                  m_Exists = True
+                  IO.Directory.EnumerateDirectories(pfad)
+                  _exists = True
               Catch ex As Exception
               End Try
           End Sub))
@@ -75,9 +73,15 @@ Public Class Tools
 
         ' On timeout the result stays False unless the probe succeeded in the meantime.
         Dim WasJoined As Boolean = t.Join(5000)
-        If Not WasJoined Then t.Abort()
+        If Not WasJoined Then
+            ' Runtimes without Thread.Abort throw here; the background probe is then left to end by itself.
+            Try
+                t.Abort()
+            Catch ex As PlatformNotSupportedException
+            End Try
+        End If
         t = Nothing
-        Return m_Exists
+        Return _exists
 
     End Function
 
