@@ -10,8 +10,6 @@ Public Class MsgList
     ''' </summary>
     Sub Print(ByVal txt As String, Optional ByVal typ As MsgTyp = MsgTyp.Standard)
 
-        Dim font1 As System.Drawing.Font = Me.Font
-
         Me._AppendText(Date.Now.ToLongTimeString & ":  " & txt & vbCrLf, typ)
         Me.ScrollToCaret()
         ' Repaints the box while the caller keeps the UI thread busy.
