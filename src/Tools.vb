@@ -80,7 +80,6 @@ Public Class Tools
             Catch ex As PlatformNotSupportedException
             End Try
         End If
-        t = Nothing
         Return _exists
 
     End Function
